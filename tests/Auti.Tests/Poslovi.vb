@@ -1,0 +1,85 @@
+Imports System.Data.SQLite
+Imports System.IO
+
+' Each test starts the program's main form on databases of its own, written where Form1 reads
+' them, and puts back whatever databases were there before.
+Public Class Poslovi
+    Implements IDisposable
+
+    Private ReadOnly m_PutDoBaze As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\Drabera d.o.o.\DrabeRauriranje"
+    Private ReadOnly m_Spremiste As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private m_Forma As Auti.Form1
+
+    Public Sub New()
+        Directory.CreateDirectory(m_Spremiste)
+        For Each baza In {"Auti.db", "Baza.db"}
+            If File.Exists(m_PutDoBaze & "\" & baza) Then File.Move(m_PutDoBaze & "\" & baza, Path.Combine(m_Spremiste, baza))
+        Next
+        Try
+            Napuni()
+        Catch
+            Dispose()
+            Throw
+        End Try
+    End Sub
+
+    Private Sub Napuni()
+        Izvrsi("Auti.db", File.ReadAllText("Auti.sql"))
+        Izvrsi("Baza.db", File.ReadAllText("Baza.sql"))
+        Izvrsi("Auti.db", "DELETE FROM Auti")
+        Izvrsi("Baza.db", "DELETE FROM Partneri")
+        For Each partner In {New Object() {5, "Auto Kovač"}, New Object() {9, "Bračni par Horvat"}, New Object() {3, "Zagrebački transport d.o.o."}}
+            Izvrsi("Baza.db", "INSERT INTO Partneri (ID, Naziv) VALUES (@p0, @p1)", partner)
+        Next
+        For Each vozilo In {New Object() {1, 5, "Golf", "VW", 2015}, New Object() {2, 5, "Octavia", "Škoda", 2018}, New Object() {3, 3, "Actros", "Mercedes", 2012}, New Object() {4, 5, "Passat", "VW", 2020}}
+            Izvrsi("Auti.db", "INSERT INTO Auti (ID, Partner, Naziv, Marka, Godina) VALUES (@p0, @p1, @p2, @p3, @p4)", vozilo)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If m_Forma IsNot Nothing Then Auti.My.MyProject.Forms.Form1 = Nothing
+        For Each baza In {"Auti.db", "Baza.db"}
+            File.Delete(m_PutDoBaze & "\" & baza)
+            If File.Exists(Path.Combine(m_Spremiste, baza)) Then File.Move(Path.Combine(m_Spremiste, baza), m_PutDoBaze & "\" & baza)
+        Next
+        Directory.Delete(m_Spremiste)
+    End Sub
+
+    Private Function Izvrsi(baza As String, sql As String, ParamArray vrijednosti() As Object) As DataTable
+        Using konekcija As New SQLiteConnection("Data Source=" & m_PutDoBaze & "\" & baza)
+            konekcija.Open()
+            Dim naredba As New SQLiteCommand(sql, konekcija)
+            For i = 0 To vrijednosti.Length - 1
+                naredba.Parameters.AddWithValue("@p" & i, vrijednosti(i))
+            Next
+            Dim tabla As New DataTable
+            tabla.Load(naredba.ExecuteReader())
+            Return tabla
+        End Using
+    End Function
+
+    ' Shows the default instance Form1 as the start does and waits until its Shown handler has
+    ' loaded both databases.
+    Private Function Pokreni() As Auti.Form1
+        m_Forma = Auti.My.MyProject.Forms.Form1
+        m_Forma.Show()
+        Dim rok = Now.AddSeconds(10)
+        Do Until m_Forma.TablaPArtneri.Rows.Count > 0 AndAlso Not m_Forma.Popunjavam OrElse Now > rok
+            Application.DoEvents()
+        Loop
+        Application.DoEvents()
+        Return m_Forma
+    End Function
+
+    Private Function Popis(grid As DataGridView, stupac As String) As String()
+        Return (From red As DataGridViewRow In grid.Rows Select CStr(red.Cells(stupac).Value)).ToArray
+    End Function
+
+    <Fact>
+    Public Sub PocetakPrikazujePartnereIVozila()
+        Dim forma = Pokreni()
+        Assert.Equal({"Auto Kovač", "Bračni par Horvat", "Zagrebački transport d.o.o."}, Popis(forma.gridPartneri, "NazivDataGridViewTextBoxColumn1"))
+        Assert.Equal({"Golf", "Octavia", "Actros", "Passat"}, (From red As DataRow In forma.TablaAuti.Rows Select CStr(red("Naziv"))).ToArray)
+    End Sub
+
+End Class
