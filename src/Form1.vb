@@ -157,16 +157,16 @@ Public Class Form1
 
             Try
 
-                If Not gridPartneri.SelectedRows(0).IsNewRow Then
-                    ' Cells(0) is the hidden ID column. For example, ID 5 gives the filter
-                    ' "Partner = 5".
-                    BindAuti.Filter = "Partner = " & gridPartneri.SelectedRows(0).Cells(0).Value.ToString
-                End If
+                ' BindPartneri's current row is the chosen partner, already when this event is
+                ' raised. For example, ID 5 gives the filter "Partner = 5".
+                BindAuti.Filter = "Partner = " & CType(BindPartneri.Current, DataRowView)("ID").ToString
+                ' The grid starts with no row selected: the chosen partner is shown as selected.
+                gridPartneri.Rows(BindPartneri.Position).Selected = True
 
             Catch ex As Exception
 
-                ' With no selected row, SelectedRows(0) throws. The filter then falls back to -1,
-                ' the Partner column's default value.
+                ' With no partner, Current is Nothing and reading it throws. The filter then falls
+                ' back to -1, the Partner column's default value.
                 BindAuti.Filter = "Partner = -1"
 
             End Try
@@ -316,9 +316,9 @@ Public Class Form1
                     ' Checked first because CInt on DBNull throws.
                     If Not e.Row("Partner").Equals(DBNull.Value) Then
                         ' -1 is the column default, meaning no partner has been chosen. The
-                        ' partner selected in gridPartneri is taken instead.
+                        ' chosen partner, BindPartneri's current row, is taken instead.
                         If CInt(e.Row("Partner")) = -1 Then
-                            e.Row("Partner") = gridPartneri.SelectedRows(0).Cells(0).Value
+                            e.Row("Partner") = CType(BindPartneri.Current, DataRowView)("ID")
                         End If
                     End If
 

@@ -82,4 +82,17 @@ Public Class Poslovi
         Assert.Equal({"Golf", "Octavia", "Actros", "Passat"}, (From red As DataRow In forma.TablaAuti.Rows Select CStr(red("Naziv"))).ToArray)
     End Sub
 
+    <Fact>
+    Public Sub OdabirPartneraPrikazujeNjegovaVozila()
+        Dim forma = Pokreni()
+        Assert.Equal({"Golf", "Octavia", "Passat"}, Popis(forma.gridVozila, "NazivDataGridViewTextBoxColumn"))
+        Assert.Equal("Auto Kovač", forma.gridPartneri.SelectedRows(0).Cells(1).Value)
+        For Each izbor In {New Object() {2, "Actros"}, New Object() {1, ""}, New Object() {0, "Golf Octavia Passat"}}
+            forma.gridPartneri.CurrentCell = forma.gridPartneri.Rows(izbor(0)).Cells(1)
+            Application.DoEvents()
+            Assert.Equal(izbor(1), String.Join(" ", Popis(forma.gridVozila, "NazivDataGridViewTextBoxColumn")))
+            Assert.Equal(forma.gridPartneri.Rows(izbor(0)), forma.gridPartneri.SelectedRows.Cast(Of DataGridViewRow).Single)
+        Next
+    End Sub
+
 End Class
