@@ -415,13 +415,12 @@ Public Class Form1
 
         If rezultat = DialogResult.Yes Then
 
-            ' Runs backwards because each removal shrinks the bound grid and shifts the rows after
-            ' it.
-            For i As Integer = gridVozila.RowCount - 1 To 0 Step -1
-                If gridVozila.Rows(i).Selected Then
-                    ' Raises RowDeleting, which deletes the row from the database.
-                    Me.TablaAuti.Rows.Remove(CType(gridVozila.Rows(i).DataBoundItem, DataRowView).Row)
-                End If
+            ' The selected rows are taken first, because each removal moves the grid's selection
+            ' to another row.
+            Dim oznaceni = (From red As DataGridViewRow In gridVozila.SelectedRows Select CType(red.DataBoundItem, DataRowView).Row).ToList
+            For Each redak In oznaceni
+                ' Raises RowDeleting, which deletes the row from the database.
+                Me.TablaAuti.Rows.Remove(redak)
             Next
 
         End If

@@ -1,5 +1,6 @@
 Imports System.Data.SQLite
 Imports System.IO
+Imports System.Reflection
 
 ' Each test starts the program's main form on databases of its own, written where Form1 reads
 ' them, and puts back whatever databases were there before.
@@ -31,8 +32,8 @@ Public Class Poslovi
         For Each partner In {New Object() {5, "Auto Kovač"}, New Object() {9, "Bračni par Horvat"}, New Object() {3, "Zagrebački transport d.o.o."}}
             Izvrsi("Baza.db", "INSERT INTO Partneri (ID, Naziv) VALUES (@p0, @p1)", partner)
         Next
-        For Each vozilo In {New Object() {1, 5, "Golf", "VW", 2015}, New Object() {2, 5, "Octavia", "Škoda", 2018}, New Object() {3, 3, "Actros", "Mercedes", 2012}, New Object() {4, 5, "Passat", "VW", 2020}}
-            Izvrsi("Auti.db", "INSERT INTO Auti (ID, Partner, Naziv, Marka, Godina) VALUES (@p0, @p1, @p2, @p3, @p4)", vozilo)
+        For Each vozilo In {New Object() {1, 5, "Golf", "VW", DBNull.Value, DBNull.Value, 2015, DBNull.Value}, New Object() {2, 5, "Octavia", "Škoda", "TMB123", "ZG-100-AA", 2018, #5/6/2023#}, New Object() {3, 3, "Actros", "Mercedes", DBNull.Value, DBNull.Value, 2012, DBNull.Value}, New Object() {4, 5, "Passat", "VW", DBNull.Value, DBNull.Value, 2020, DBNull.Value}}
+            Izvrsi("Auti.db", "INSERT INTO Auti (ID, Partner, Naziv, Marka, Sasija, Registracija, Godina, DatumReg) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)", vozilo)
         Next
     End Sub
 
@@ -75,6 +76,34 @@ Public Class Poslovi
         Return (From red As DataGridViewRow In grid.Rows Select CStr(red.Cells(stupac).Value)).ToArray
     End Function
 
+    ' Clicks a link of the form as a user does: its LinkClicked handlers run.
+    Private Sub Klikni(veza As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(veza, {New LinkLabelLinkClickedEventArgs(veza.Links(0))})
+    End Sub
+
+    ' Answers the next modal dialog once it is shown and has loaded, as a user would.
+    Private Sub Odgovori(radnja As Action(Of Form))
+        Dim tajmer As New Timer With {.Interval = 100}
+        AddHandler tajmer.Tick, Sub()
+                                    Dim dijalog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                    If dijalog IsNot Nothing Then
+                                        tajmer.Dispose()
+                                        Application.DoEvents()
+                                        radnja(dijalog)
+                                    End If
+                                End Sub
+        tajmer.Start()
+    End Sub
+
+    ' Answers the confirmation with the button that a user reads, "Yes" or "No".
+    Private Sub Potvrdi(odgovor As DialogResult)
+        Odgovori(Sub(dijalog) dijalog.Controls.OfType(Of Button).First(Function(gumb) gumb.Text = odgovor.ToString).PerformClick())
+    End Sub
+
+    Private Function Procitaj(stupac As String, vrijednost As Object) As Object()
+        Return Izvrsi("Auti.db", "SELECT Partner, Naziv, Marka, Sasija, Registracija, Godina, Napomena1, Napomena2, DatumReg FROM Auti WHERE " & stupac & " = @p0", vrijednost).Rows.Cast(Of DataRow).Single.ItemArray
+    End Function
+
     <Fact>
     Public Sub PocetakPrikazujePartnereIVozila()
         Dim forma = Pokreni()
@@ -93,6 +122,21 @@ Public Class Poslovi
             Assert.Equal(izbor(1), String.Join(" ", Popis(forma.gridVozila, "NazivDataGridViewTextBoxColumn")))
             Assert.Equal(forma.gridPartneri.Rows(izbor(0)), forma.gridPartneri.SelectedRows.Cast(Of DataGridViewRow).Single)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub BrisanjeBriseSamoOznacenaVozila()
+        Dim forma = Pokreni()
+        forma.gridVozila.CurrentCell = forma.gridVozila.Rows(2).Cells(1)
+        Potvrdi(DialogResult.No)
+        Klikni(forma.LinkLabel1)
+        Assert.Equal(4L, Izvrsi("Auti.db", "SELECT COUNT(*) FROM Auti").Rows(0)(0))
+
+        Potvrdi(DialogResult.Yes)
+        Klikni(forma.LinkLabel1)
+        Assert.Equal({"Golf", "Octavia", "Actros"}, Izvrsi("Auti.db", "SELECT Naziv FROM Auti ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(red) CStr(red(0))))
+        Assert.Equal({"Golf", "Octavia"}, Popis(forma.gridVozila, "NazivDataGridViewTextBoxColumn"))
+        Assert.Equal(3, forma.TablaAuti.Rows.Count)
     End Sub
 
 End Class
