@@ -125,6 +125,77 @@ Public Class Poslovi
     End Sub
 
     <Fact>
+    Public Sub NovoVoziloSeSpremaZaOdabranogPartnera()
+        Dim forma = Pokreni()
+        forma.gridPartneri.CurrentCell = forma.gridPartneri.Rows(1).Cells(1)
+        Dim ponuda As String() = Nothing
+        Odgovori(Sub(dijalog)
+                     Dim frm = CType(dijalog, Auti.frmDodaj)
+                     ponuda = frm.txNaziv.AutoCompleteCustomSource.Cast(Of String).ToArray
+                     frm.txNaziv.Text = "Clio"
+                     frm.txMarka.Text = "Renault"
+                     frm.txBrojSasije.Text = "VF1"
+                     frm.nmrGodina.Value = 2019
+                     frm.txRegistracija.Text = "ZG-123-AB"
+                     frm.dtpDatumReg.Value = #3/4/2024#
+                     frm.txNapomena.Text = "prva"
+                     frm.txNapomena1.Text = "druga"
+                     frm.btnDodaj.PerformClick()
+                 End Sub)
+        Klikni(forma.LinkLabel3)
+        Assert.Equal({"Golf", "Octavia", "Actros", "Passat"}, ponuda)
+        Assert.Equal(New Object() {9L, "Clio", "Renault", "VF1", "ZG-123-AB", 2019L, "prva", "druga", #3/4/2024#}, Procitaj("Naziv", "Clio"))
+        Assert.Equal({"Clio"}, Popis(forma.gridVozila, "NazivDataGridViewTextBoxColumn"))
+    End Sub
+
+    <Fact>
+    Public Sub DijalogNeSpremaBezNazivaNiNakonOdustajanja()
+        Dim forma = Pokreni()
+        Dim greska As String = Nothing, otvoren As Boolean
+        Odgovori(Sub(dijalog)
+                     Dim frm = CType(dijalog, Auti.frmDodaj)
+                     frm.txMarka.Text = "Renault"
+                     frm.btnDodaj.PerformClick()
+                     greska = frm.greskica.GetError(frm.txNaziv)
+                     otvoren = frm.Visible
+                     frm.Button2.PerformClick()
+                 End Sub)
+        Klikni(forma.LinkLabel3)
+        Assert.Equal("Unesite naziv vozila !!!", greska)
+        Assert.True(otvoren)
+        Assert.Equal(4L, Izvrsi("Auti.db", "SELECT COUNT(*) FROM Auti").Rows(0)(0))
+
+        ' Without a registration, its date is not kept either.
+        Odgovori(Sub(dijalog)
+                     Dim frm = CType(dijalog, Auti.frmDodaj)
+                     frm.txNaziv.Text = "Clio"
+                     frm.txMarka.Text = "Renault"
+                     frm.btnDodaj.PerformClick()
+                 End Sub)
+        Klikni(forma.LinkLabel3)
+        Assert.Equal(New Object() {5L, "Clio", "Renault", DBNull.Value, DBNull.Value, CLng(Now.Year), DBNull.Value, DBNull.Value, DBNull.Value}, Procitaj("Naziv", "Clio"))
+    End Sub
+
+    <Fact>
+    Public Sub UredjivanjeMijenjaOznacenoVozilo()
+        Dim forma = Pokreni()
+        forma.gridVozila.CurrentCell = forma.gridVozila.Rows(1).Cells(1)
+        Dim prikazano As Object() = Nothing
+        Odgovori(Sub(dijalog)
+                     Dim frm = CType(dijalog, Auti.frmDodaj)
+                     prikazano = {frm.txNaziv.Text, frm.txMarka.Text, frm.txBrojSasije.Text, frm.nmrGodina.Value, frm.txRegistracija.Text, frm.dtpDatumReg.Value.Date, frm.btnDodaj.Text}
+                     frm.txRegistracija.Text = "ST-999-ZZ"
+                     frm.dtpDatumReg.Value = #1/2/2025#
+                     frm.txNapomena.Text = "servis"
+                     frm.btnDodaj.PerformClick()
+                 End Sub)
+        Klikni(forma.LinkLabel2)
+        Assert.Equal(New Object() {"Octavia", "Škoda", "TMB123", 2018D, "ZG-100-AA", #5/6/2023#, "Prihvati promijene"}, prikazano)
+        Assert.Equal(New Object() {5L, "Octavia", "Škoda", "TMB123", "ST-999-ZZ", 2018L, "servis", DBNull.Value, #1/2/2025#}, Procitaj("ID", 2))
+        Assert.Equal(4L, Izvrsi("Auti.db", "SELECT COUNT(*) FROM Auti").Rows(0)(0))
+    End Sub
+
+    <Fact>
     Public Sub BrisanjeBriseSamoOznacenaVozila()
         Dim forma = Pokreni()
         forma.gridVozila.CurrentCell = forma.gridVozila.Rows(2).Cells(1)
