@@ -316,8 +316,9 @@ Public Class Form1
                     ' Checked first because CInt on DBNull throws.
                     If Not e.Row("Partner").Equals(DBNull.Value) Then
                         ' -1 is the column default, meaning no partner has been chosen. The
-                        ' chosen partner, BindPartneri's current row, is taken instead.
-                        If CInt(e.Row("Partner")) = -1 Then
+                        ' chosen partner, BindPartneri's current row, is taken instead. With no
+                        ' partner at all the vehicle keeps -1, the value that the filter then shows.
+                        If CInt(e.Row("Partner")) = -1 AndAlso BindPartneri.Current IsNot Nothing Then
                             e.Row("Partner") = CType(BindPartneri.Current, DataRowView)("ID")
                         End If
                     End If

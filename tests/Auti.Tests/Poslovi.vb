@@ -146,6 +146,23 @@ Public Class Poslovi
         Assert.Equal({"Golf", "Octavia", "Actros", "Passat"}, ponuda)
         Assert.Equal(New Object() {9L, "Clio", "Renault", "VF1", "ZG-123-AB", 2019L, "prva", "druga", #3/4/2024#}, Procitaj("Naziv", "Clio"))
         Assert.Equal({"Clio"}, Popis(forma.gridVozila, "NazivDataGridViewTextBoxColumn"))
+
+        ' With no partner at all, the vehicle keeps -1 and later changes are still stored.
+        Izvrsi("Baza.db", "DELETE FROM Partneri")
+        forma.Povezivanje()
+        Dim greska As Exception = Nothing
+        Odgovori(Sub(dijalog)
+                     Dim frm = CType(dijalog, Auti.frmDodaj)
+                     frm.txNaziv.Text = "Twingo"
+                     frm.txMarka.Text = "Renault"
+                     greska = Record.Exception(Sub() frm.btnDodaj.PerformClick())
+                     frm.Close()
+                 End Sub)
+        Klikni(forma.LinkLabel3)
+        Assert.Null(greska)
+        Assert.Equal(-1L, Procitaj("Naziv", "Twingo")(0))
+        Assert.Equal({"Twingo"}, Popis(forma.gridVozila, "NazivDataGridViewTextBoxColumn"))
+        Assert.False(forma.Popunjavam)
     End Sub
 
     <Fact>
