@@ -57,8 +57,8 @@ Public Class Form1
                         For i = 0 To .FieldCount - 1
 
                             ' Copies by column name, so each column the query returns must exist
-                            ' in TablaAuti. An exception here ends this table's load silently and
-                            ' keeps the rows read so far.
+                            ' in TablaAuti. An exception here ends this table's load with its
+                            ' message and keeps the rows read so far.
                             redak(.GetName(i)) = .Item(i)
 
                         Next
@@ -73,6 +73,7 @@ Public Class Form1
 
             Catch ex As Exception
 
+                MsgBox(ex.Message)
 
             End Try
 
@@ -114,6 +115,7 @@ Public Class Form1
 
             Catch ex As Exception
 
+                MsgBox(ex.Message)
 
             End Try
 
