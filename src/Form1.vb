@@ -140,14 +140,13 @@ Public Class Form1
 
     End Sub
 
-    Delegate Sub P()
     Private Sub Form1_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         ' Handles pending paint messages so the form is drawn before loading starts.
         Application.DoEvents()
 
         ' Defers loading until Shown has returned.
-        BeginInvoke(New P(AddressOf Povezivanje))
+        BeginInvoke(New MethodInvoker(AddressOf Povezivanje))
 
     End Sub
 

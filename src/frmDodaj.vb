@@ -9,8 +9,6 @@ Public Class frmDodaj
     Private AutoNaziv As AutoCompleteStringCollection
     Private AutoMarka As AutoCompleteStringCollection
 
-    Public Delegate Sub AnonymousDelegate()
-
     Public Property Redak() As DataRow
         Get
             Return mRedak
@@ -48,7 +46,7 @@ Public Class frmDodaj
         ' Deferred through BeginInvoke so the lists fill and the fields load only after the Shown
         ' handler returns. DoEvents first lets the form finish painting before the table is
         ' scanned.
-        BeginInvoke(New AnonymousDelegate(AddressOf Povezi))
+        BeginInvoke(New MethodInvoker(AddressOf Povezi))
     End Sub
 
     Private Sub Povezi()
