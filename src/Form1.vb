@@ -360,9 +360,9 @@ Public Class Form1
 
     Private Sub gridVozila_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles gridVozila.DataError
 
-        ' Cells(1) is Naziv, which TablaAuti does not allow to be null.
-        If gridVozila.Rows(e.RowIndex).Cells(1).Value.Equals(DBNull.Value) Then
-            gridVozila.Rows(e.RowIndex).Cells(1).ErrorText = "Unesite podatak ili pritisnite tipku ""ESC"" !!!"
+        ' TablaAuti does not allow Naziv to be null.
+        If gridVozila.Rows(e.RowIndex).Cells(NazivDataGridViewTextBoxColumn.Index).Value.Equals(DBNull.Value) Then
+            gridVozila.Rows(e.RowIndex).Cells(NazivDataGridViewTextBoxColumn.Index).ErrorText = "Unesite podatak ili pritisnite tipku ""ESC"" !!!"
             e.Cancel = True
         End If
 
